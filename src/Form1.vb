@@ -153,7 +153,7 @@ sk:
             Dim resp As Net.WebResponse = req.GetResponse()
             Dim icon As System.IO.Stream = resp.GetResponseStream()
             Dim ico As System.Drawing.Image = System.Drawing.Image.FromStream(icon)
-            Dim nav As String = env + "\favicon.png"
+            Dim nav As String = IO.Path.Combine(env, "favicon.png")
             ico.Save(nav, ImageFormat.Png)
             resp.Close()
             ' Loading from an in-memory copy of the bytes leaves favicon.png unlocked, so the next

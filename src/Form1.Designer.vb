@@ -128,6 +128,8 @@ Partial Class Form1
         '
         Me.ToolStripTextBox1.Name = "ToolStripTextBox1"
         Me.ToolStripTextBox1.Size = New System.Drawing.Size(750, 25)
+        ' Mono sizes a ToolStripTextBox to its text; this minimum keeps the designer's width there.
+        Me.ToolStripTextBox1.TextBox.MinimumSize = Me.ToolStripTextBox1.Size
         '
         'ToolStripButton3
         '

@@ -28,6 +28,7 @@ Public Class Form1Tests
     <Fact>
     Public Sub GoNavigatesAddressesAsTypedAndSearchesOtherText()
         Dim browser = Start()
+        Assert.Equal(750, browser.ToolStripTextBox1.TextBox.Width)
         Go(browser, Site & "a.html", "Page A")
         browser.ToolStripTextBox1.Text = "findme"
         Raise(browser.ToolStripTextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))

@@ -85,7 +85,7 @@ Partial Class Options
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "Options"
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Options"
         Me.ResumeLayout(False)
         Me.PerformLayout()

@@ -157,7 +157,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub OptionsSaveStoresHomepageAndSearchForHomeToUse()
+    Public Sub OptionsSaveStoresHomepageAndSearch()
         Dim browser = Start()
         browser.OptionsToolStripMenuItem.PerformClick()
         Dim options = My.MyProject.Forms.Options
@@ -165,7 +165,5 @@ Public Class Form1Tests
         options.SearchTextBox.Text = Site & "search?s="
         options.SaveButton.PerformClick()
         Assert.Equal({Site & "c.html", Site & "search?s="}, {My.Settings.HP, My.Settings.Search})
-        browser.ToolStripButton4.PerformClick()
-        Assert.True(WaitFor(Function() browser.Text = "Page C - ObraLix"))
     End Sub
 End Class

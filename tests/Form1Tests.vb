@@ -22,7 +22,7 @@ Public Class Form1Tests
         homepage.OKButton.PerformClick()
         Assert.Equal(Site & "a.html", My.Settings.HP)
         Assert.False(My.Settings.First)
-        Assert.True(WaitFor(Function() browser.Text = "Page A - ObraLix"))
+        AssertTitle(browser, "Page A")
     End Sub
 
     <Fact>
@@ -32,7 +32,7 @@ Public Class Form1Tests
         Go(browser, Site & "a.html", "Page A")
         browser.ToolStripTextBox1.Text = "findme"
         Raise(browser.ToolStripTextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-        Assert.True(WaitFor(Function() browser.Text = "Results - ObraLix"))
+        AssertTitle(browser, "Results")
         Assert.Equal(Site & "search?q=findme", browser.ToolStripTextBox1.Text)
     End Sub
 
@@ -49,9 +49,9 @@ Public Class Form1Tests
         Dim browser = Start()
         Go(browser, Site & "a.html", "Page A")
         browser.ToolStripButton1.PerformClick()
-        Assert.True(WaitFor(Function() browser.Text = "Page B - ObraLix"))
+        AssertTitle(browser, "Page B")
         browser.ToolStripButton2.PerformClick()
-        Assert.True(WaitFor(Function() browser.Text = "Page A - ObraLix"))
+        AssertTitle(browser, "Page A")
     End Sub
 
     <Fact>
@@ -67,7 +67,7 @@ Public Class Form1Tests
         Dim browser = Start()
         Go(browser, Site & "a.html", "Page A")
         browser.ToolStripButton4.PerformClick()
-        Assert.True(WaitFor(Function() browser.Text = "Page B - ObraLix"))
+        AssertTitle(browser, "Page B")
     End Sub
 
     <Fact>
@@ -98,7 +98,7 @@ Public Class Form1Tests
         Assert.Equal({Site & "b.html"}, My.Settings.BMK.Cast(Of String)())
         Go(browser, Site & "a.html", "Page A")
         browser.ToolStripSplitButton1.DropDownItems(0).PerformClick()
-        Assert.True(WaitFor(Function() browser.Text = "Page B - ObraLix"))
+        AssertTitle(browser, "Page B")
     End Sub
 
     <Fact>
@@ -126,7 +126,7 @@ Public Class Form1Tests
         Dim page = Path.Combine(Path.GetTempPath(), "obralix-open.htm")
         File.WriteAllText(page, "<html><head><title>Local Page</title></head><body>local</body></html>")
         Answer(browser.OpenFileDialog1, page, browser.OpenToolStripMenuItem)
-        Assert.True(WaitFor(Function() browser.Text = "Local Page - ObraLix"))
+        AssertTitle(browser, "Local Page")
     End Sub
 
     <Fact>

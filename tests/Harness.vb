@@ -60,7 +60,7 @@ Public MustInherit Class Harness
         My.Settings.Search = Site & "search?q="
         Dim browser = My.MyProject.Forms.Form1
         browser.Show()
-        If Not first Then Assert.True(WaitFor(Function() browser.Text = "Page B - ObraLix"))
+        If Not first Then AssertTitle(browser, "Page B")
         Return browser
     End Function
 
@@ -77,6 +77,11 @@ Public MustInherit Class Harness
     Protected Shared Sub Go(ByVal browser As Form1, ByVal address As String, ByVal title As String)
         browser.ToolStripTextBox1.Text = address
         browser.ToolStripButton3.PerformClick()
+        AssertTitle(browser, title)
+    End Sub
+
+    ''' <summary>Waits until the window title shows the page's title, as Form_title sets it.</summary>
+    Protected Shared Sub AssertTitle(ByVal browser As Form1, ByVal title As String)
         Assert.True(WaitFor(Function() browser.Text = title & " - ObraLix"), browser.Text)
     End Sub
 

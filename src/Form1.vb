@@ -40,7 +40,7 @@ Public Class Form1
 
             GoTo sk
         End If
-        If ToolStripTextBox1.Text.Contains("http://") Then
+        If ToolStripTextBox1.Text.Contains("http://") Or ToolStripTextBox1.Text.Contains("https://") Then
 
             GoTo sk
         End If

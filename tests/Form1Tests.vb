@@ -30,6 +30,7 @@ Public Class Form1Tests
         Dim browser = Start()
         Assert.Equal(750, browser.ToolStripTextBox1.TextBox.Width)
         Go(browser, Site & "a.html", "Page A")
+        Go(browser, "https://127.0.0.1/", "Missing Title")
         browser.ToolStripTextBox1.Text = "findme"
         Raise(browser.ToolStripTextBox1, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         AssertTitle(browser, "Results")

@@ -144,18 +144,19 @@ sk:
     ''' ImageList1 image 0 instead.
     ''' </summary>
     Private Sub FavIcon_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FavIcon.Tick
-
+        Dim old As Image = ToolStripButton5.Image
         Try
             Dim uri As New Uri(ToolStripTextBox1.Text)
             Dim env As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
             Dim iconLink As String = ("http://" & uri.Host & "/favicon.ico")
             Dim req As Net.WebRequest = Net.WebRequest.Create(iconLink)
-            Dim resp As Net.WebResponse = req.GetResponse()
-            Dim icon As System.IO.Stream = resp.GetResponseStream()
-            Dim ico As System.Drawing.Image = System.Drawing.Image.FromStream(icon)
             Dim nav As String = IO.Path.Combine(env, "favicon.png")
-            ico.Save(nav, ImageFormat.Png)
-            resp.Close()
+            Using resp As Net.WebResponse = req.GetResponse()
+                Dim icon As System.IO.Stream = resp.GetResponseStream()
+                Using ico As System.Drawing.Image = System.Drawing.Image.FromStream(icon)
+                    ico.Save(nav, ImageFormat.Png)
+                End Using
+            End Using
             ' Loading from an in-memory copy of the bytes leaves favicon.png unlocked, so the next
             ' tick can overwrite it.
             Dim ikon As Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(nav)))
@@ -164,6 +165,7 @@ sk:
         Catch ex As Exception
             ToolStripButton5.Image = ImageList1.Images(0)
         End Try
+        If old IsNot Nothing Then old.Dispose()
 
     End Sub
   

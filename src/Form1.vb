@@ -182,11 +182,11 @@ sk:
 
     Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim writer As New System.IO.StreamWriter(SaveFileDialog1.FileName)
-            ' Only the body's inner HTML is written, not the head or the body tag itself.
-            Dim writeabletext As String = WebBrowser1.Document.Body.InnerHtml.ToString
-            writer.Write(writeabletext)
-            writer.Close()
+            Using writer As New System.IO.StreamWriter(SaveFileDialog1.FileName)
+                ' Only the body's inner HTML is written, not the head or the body tag itself.
+                Dim writeabletext As String = WebBrowser1.Document.Body.InnerHtml.ToString
+                writer.Write(writeabletext)
+            End Using
         End If
     End Sub
 
@@ -219,10 +219,12 @@ sk:
         Dim BM As New Bitmap(Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height)
         Dim GFX As Graphics = Graphics.FromImage(BM)
         GFX.CopyFromScreen(Screen.PrimaryScreen.Bounds.X, Screen.PrimaryScreen.Bounds.Y, 0, 0, Screen.PrimaryScreen.Bounds.Size, CopyPixelOperation.SourceCopy)
+        GFX.Dispose()
         If SaveFileDialog2BM.ShowDialog() = Windows.Forms.DialogResult.OK Then
             BM.Save(SaveFileDialog2BM.FileName, System.Drawing.Imaging.ImageFormat.Jpeg)
 
         End If
+        BM.Dispose()
     End Sub
 
     Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

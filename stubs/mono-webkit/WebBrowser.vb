@@ -129,8 +129,11 @@ Namespace Global.Mono.WebKit
             Return True
         End Function
 
+        ''' <summary>Loads at once: Mono's WebBrowser drops the document before it calls Reload, and
+        ''' also reloads when its form is disabled or enabled around a modal dialog, so a queued load
+        ''' would leave no document for the code that runs when the dialog closes.</summary>
         Public Sub Reload(ByVal reloadOption As ReloadOption)
-            If index >= 0 Then Start(history(index))
+            If index >= 0 Then Show(history(index))
         End Sub
 
         ''' <summary>An absolute http, https or file URL is taken as it is, an existing file path as its

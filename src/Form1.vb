@@ -9,8 +9,8 @@ Public Class Form1
 
         Thread_ico = New Threading.Thread(AddressOf favico_get)
         ' Rebuilds the bookmark menu from settings. Each item shares bmkbutton_click.
-        For Each _ip As String In My.Settings.BMK
-                ToolStripSplitButton1.DropDownItems.Add(_ip, Nothing, AddressOf bmkbutton_click)
+        For Each bookmark As String In My.Settings.BMK
+                ToolStripSplitButton1.DropDownItems.Add(bookmark, Nothing, AddressOf bmkbutton_click)
         Next
         ' When First is set, _HP is shown instead of navigating to the saved homepage.
         If My.Settings.First = True Then
@@ -26,7 +26,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Status_Label.Tick
+    Private Sub Status_Label_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Status_Label.Tick
         Try
             ToolStripStatusLabel1.Text = WebBrowser1.StatusText
         Catch ex As Exception
@@ -150,16 +150,16 @@ sk:
             Dim env As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
             Dim iconLink As String = ("http://" & uri.Host & "/favicon.ico")
             Dim req As Net.WebRequest = Net.WebRequest.Create(iconLink)
-            Dim nav As String = IO.Path.Combine(env, "favicon.png")
+            Dim iconPath As String = IO.Path.Combine(env, "favicon.png")
             Using resp As Net.WebResponse = req.GetResponse()
                 Dim icon As System.IO.Stream = resp.GetResponseStream()
                 Using ico As System.Drawing.Image = System.Drawing.Image.FromStream(icon)
-                    ico.Save(nav, ImageFormat.Png)
+                    ico.Save(iconPath, ImageFormat.Png)
                 End Using
             End Using
             ' Loading from an in-memory copy of the bytes leaves favicon.png unlocked, so the next
             ' tick can overwrite it.
-            Dim ikon As Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(nav)))
+            Dim ikon As Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(iconPath)))
             ToolStripButton5.Image = ikon
 
         Catch ex As Exception

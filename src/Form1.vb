@@ -44,8 +44,7 @@ Public Class Form1
 
             GoTo sk
         End If
-        Dim slist As String = ToolStripTextBox1.Text
-        ToolStripTextBox1.Text = My.Settings.Search + slist
+        ToolStripTextBox1.Text = My.Settings.Search + ToolStripTextBox1.Text
 ' Typed addresses and search text both reach Navigate from here.
 sk:
         Try
@@ -147,20 +146,17 @@ sk:
         Dim old As Image = ToolStripButton5.Image
         Try
             Dim uri As New Uri(ToolStripTextBox1.Text)
-            Dim env As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
-            Dim iconLink As String = ("http://" & uri.Host & "/favicon.ico")
+            Dim iconLink As String = "http://" & uri.Host & "/favicon.ico"
             Dim req As Net.WebRequest = Net.WebRequest.Create(iconLink)
-            Dim iconPath As String = IO.Path.Combine(env, "favicon.png")
+            Dim iconPath As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "favicon.png")
             Using resp As Net.WebResponse = req.GetResponse()
-                Dim icon As System.IO.Stream = resp.GetResponseStream()
-                Using ico As System.Drawing.Image = System.Drawing.Image.FromStream(icon)
+                Using ico As System.Drawing.Image = System.Drawing.Image.FromStream(resp.GetResponseStream())
                     ico.Save(iconPath, ImageFormat.Png)
                 End Using
             End Using
             ' Loading from an in-memory copy of the bytes leaves favicon.png unlocked, so the next
             ' tick can overwrite it.
-            Dim ikon As Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(iconPath)))
-            ToolStripButton5.Image = ikon
+            ToolStripButton5.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(iconPath)))
 
         Catch ex As Exception
             ToolStripButton5.Image = ImageList1.Images(0)
@@ -184,8 +180,7 @@ sk:
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Using writer As New System.IO.StreamWriter(SaveFileDialog1.FileName)
                 ' Only the body's inner HTML is written, not the head or the body tag itself.
-                Dim writeabletext As String = WebBrowser1.Document.Body.InnerHtml.ToString
-                writer.Write(writeabletext)
+                writer.Write(WebBrowser1.Document.Body.InnerHtml.ToString)
             End Using
         End If
     End Sub
